@@ -1,6 +1,6 @@
 Imports System.Drawing
 
-Namespace Conversion
+Namespace Conversion.Classic
 
 ''' <summary>
 ''' Carries a cell's source area and its index in the result grids.

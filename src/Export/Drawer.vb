@@ -6,6 +6,11 @@ Imports ImageTyper.Conversion.Methods
 
 Namespace Export
     ''' <summary>
+    ''' Called by Drawer once the buffer is drawn, on the refresh thread.
+    ''' </summary>
+    Public Delegate Sub RefreshCallback()
+
+    ''' <summary>
     ''' Renders the converted characters and colours into a shared bitmap for preview. All state is
     ''' shared, so there is only one buffer for the whole program.
     ''' </summary>

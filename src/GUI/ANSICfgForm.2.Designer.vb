@@ -16,6 +16,7 @@ Partial Class ANSICfgForm
     End Sub
 
     'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
 
     'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
     'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  

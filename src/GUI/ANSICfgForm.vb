@@ -1,4 +1,4 @@
-Namespace GUI
+Namespace GUI.Classic
 ''' <summary>
 ''' Layout only: sixteen foreground and eight background colour boxes from the designer part.
 ''' </summary>

@@ -16,6 +16,7 @@ Partial Class AboutForm
     End Sub
 
     'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents TableLayoutPanel As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents LogoPictureBox As System.Windows.Forms.PictureBox

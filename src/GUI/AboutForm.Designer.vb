@@ -1,4 +1,4 @@
-Namespace GUI
+Namespace GUI.Classic
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class AboutForm
     Inherits System.Windows.Forms.Form

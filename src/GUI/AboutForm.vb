@@ -1,4 +1,4 @@
-Namespace GUI
+Namespace GUI.Classic
 ''' <summary>
 ''' Only closes the dialog. Its text is set in the designer part.
 ''' </summary>

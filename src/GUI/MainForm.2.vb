@@ -157,6 +157,14 @@ Friend Class MainForm
         guiWorking = False
     End Sub
 
+    ''' <summary>
+    ''' Redraws the result into Drawer's buffer on its own thread. With refreshDisplay the display
+    ''' repaints once the buffer is ready. Before any result there is nothing to draw.
+    ''' </summary>
+    Private Sub refreshDrawer(ByVal refreshDisplay As Boolean)
+        Drawer.BeginRefreshBuffer(If(refreshDisplay, New RefreshCallback(AddressOf Display.Refresh), Nothing))
+    End Sub
+
     Private Sub CharClip_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudChrWidth.ValueChanged, nudChrHeight.ValueChanged
         Drawer.CharRange = New Size(CInt(nudChrWidth.Value), CInt(nudChrHeight.Value))
         refreshDrawer(True)

@@ -1,6 +1,6 @@
 Imports System.IO
 
-Namespace GUI
+Namespace GUI.Classic
 Public Class MainForm
 
     Private fltExtImg As String

@@ -5,11 +5,32 @@ Namespace Conversion.Methods
 ''' a time.
 ''' </summary>
 Public Interface IConversion
-    ReadOnly Property MethodName() As String
+    ReadOnly Property Name() As String
 End Interface
+
+''' <summary>
+''' The table a character set was sampled from.
+''' </summary>
+Public Enum SourceSetType
+    ASCII
+    ANSI
+End Enum
 
 Public Interface ICharacterConversion
     Inherits IConversion
+
+    ''' <summary>
+    ''' The characters the method picks from.
+    ''' </summary>
+    ReadOnly Property SourceSet() As Char()
+    ReadOnly Property DerivedFrom() As SourceSetType
+End Interface
+
+''' <summary>
+''' A method with its own settings dialog, opened by MainForm's Configure button.
+''' </summary>
+Public Interface IConfigurable
+    Sub ShowCfgGUI()
 End Interface
 
 Public Interface IColorConversion

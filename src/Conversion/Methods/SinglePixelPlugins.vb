@@ -28,6 +28,21 @@ Namespace Conversion.Methods
             End Get
         End Property
 
+        ''' <summary>
+        ''' The one character, taken from the ascii table by its dialog.
+        ''' </summary>
+        Public ReadOnly Property SourceSet() As Char() Implements ICharacterConversion.SourceSet
+            Get
+                Return New Char() {ch}
+            End Get
+        End Property
+
+        Public ReadOnly Property DerivedFrom() As SourceSetType Implements ICharacterConversion.DerivedFrom
+            Get
+                Return SourceSetType.ASCII
+            End Get
+        End Property
+
         Public Overrides Function ToString() As String
             Return Name
         End Function
