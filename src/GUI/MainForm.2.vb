@@ -77,6 +77,8 @@ Friend Class MainForm
         If guiWorking Then Return
         guiWorking = True
         Select Case True
+            Case e.NewValue = CheckState.Unchecked
+                Converter.AppliedConversions.Remove(clstConversions.SelectedItem)
             Case TypeOf clstConversions.SelectedItem Is ICharacterConversion
                 selectMethod(Of ICharacterConversion)(CType(clstConversions.SelectedItem, ICharacterConversion))
             Case TypeOf clstConversions.SelectedItem Is IColorConversion

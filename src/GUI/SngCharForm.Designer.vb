@@ -33,6 +33,7 @@ Partial Class SngCharForm
         '
         Me.lstChars.Location = New System.Drawing.Point(12, 12)
         Me.lstChars.Name = "lstChars"
+        Me.lstChars.Size = New System.Drawing.Size(246, 252)
         Me.lstChars.View = System.Windows.Forms.View.LargeIcon
         '
         'btnOK
