@@ -129,13 +129,16 @@ Public Class Converter
     ''' last call frees the bytes, sets progress to 1 and raises Finished.
     ''' </summary>
     Friend Shared Sub closeThread(ByVal t As Conversion.ConversionThread)
-        If t IsNot Nothing Then threads.Remove(t)
-        If starter Is Nothing AndAlso threads.Count = 0 Then
-            ConversionThread.DeleteBytes()
+        ' Workers end while the starter still adds others, so the list is changed under a lock.
+        SyncLock threads
+            If t IsNot Nothing Then threads.Remove(t)
+            If starter Is Nothing AndAlso threads.Count = 0 Then
+                ConversionThread.DeleteBytes()
 
-            prg = 1
-            RaiseEvent Finished()
-        End If
+                prg = 1
+                RaiseEvent Finished()
+            End If
+        End SyncLock
     End Sub
 
     Private Shared Sub startThreads(ByVal count As Object)
@@ -153,7 +156,9 @@ Public Class Converter
                 If CInt(x + columnwidth) > src.Width Then columnwidth = CInt(src.Width - x)
 
                 c = New ConversionThread(New Rectangle(x, 0, columnwidth, src.Height))
-                threads.Add(c)
+                SyncLock threads
+                    threads.Add(c)
+                End SyncLock
                 If Double.IsNaN(prg) Then prg = 0
                 c.start()
             Next
