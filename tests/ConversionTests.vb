@@ -20,6 +20,18 @@ Friend Module Conversions
         Return b
     End Function
 
+    ''' <summary>
+    ''' Whether the first 8x8 cell holds a pixel of the purple that TwoBlocks' left block averages to.
+    ''' </summary>
+    Function HasPurple(ByVal bmp As Bitmap) As Boolean
+        For x As Integer = 0 To 7
+            For y As Integer = 0 To 7
+                If bmp.GetPixel(x, y).G < 128 And bmp.GetPixel(x, y).B > 64 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
     Sub Convert(ByVal src As Bitmap, ByVal ParamArray methods() As IConversion)
         Converter.AppliedConversions.Clear()
         For Each m In methods

@@ -40,12 +40,6 @@ Public Class ExportTests
         End Using
 
         Assert.Equal(New Size(16, 8), bmp.Size)
-        Dim purple As Boolean = False
-        For x As Integer = 0 To 7
-            For y As Integer = 0 To 7
-                If bmp.GetPixel(x, y).G < 128 And bmp.GetPixel(x, y).B > 64 Then purple = True
-            Next
-        Next
-        Assert.True(purple, "the X in the first cell is not drawn in its colour")
+        Assert.True(HasPurple(bmp), "the X in the first cell is not drawn in its colour")
     End Sub
 End Class

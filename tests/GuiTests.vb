@@ -77,13 +77,36 @@ Public Class GuiTests
         Assert.True(ticks <= 200, "the result was not converted and drawn")
         Assert.Equal("X"c, Converter.Characters(0, 0))
         Assert.True(form.tsmExport.Enabled)
-        Dim purple As Boolean = False
-        For x As Integer = 0 To 7
-            For y As Integer = 0 To 7
-                If shown.GetPixel(x, y).G < 128 And shown.GetPixel(x, y).B > 64 Then purple = True
-            Next
-        Next
-        Assert.True(purple, "the display does not show the X in its colour")
+        Assert.True(HasPurple(shown), "the display does not show the X in its colour")
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsProductAndVersion()
+        Dim about As New GUI.AboutForm
+        Dim texts As String = Nothing
+        whileOpen(Function()
+                      texts = about.LabelProductName.Text & ", " & about.LabelVersion.Text
+                      about.OKButton.PerformClick()
+                      Return True
+                  End Function, Sub() about.ShowDialog())
+
+        Assert.Equal("ImageTyper, Version 1.0.0.0", texts)
+    End Sub
+
+    <Fact>
+    Public Sub CharacterDialogChoosesTableAndSteps()
+        Dim p As New CharacterPlugin
+        whileOpen(Function()
+                      Dim f As GUI.ANSICfgForm = Application.OpenForms.OfType(Of GUI.ANSICfgForm).FirstOrDefault
+                      If f Is Nothing Then Return False
+                      f.radANSI.Checked = True
+                      f.nudSteps.Value = 2
+                      f.btnClose.PerformClick()
+                      Return True
+                  End Function, AddressOf p.ShowCfgGUI)
+
+        Assert.Equal(SourceSetType.ANSI, p.DerivedFrom)
+        Assert.Equal(2, p.SourceSet.Length)
     End Sub
 
     ''' <summary>
