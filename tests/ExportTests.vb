@@ -3,8 +3,6 @@ Imports System.Threading
 Imports ImageTyper.Conversion.Methods
 Imports ImageTyper.Export
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class ExportTests
     Private Shared Function text(ByVal gaps As Boolean) As String
         Dim mem As New MemoryStream
