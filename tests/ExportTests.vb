@@ -40,4 +40,27 @@ Public Class ExportTests
         Assert.Equal(New Size(16, 8), bmp.Size)
         Assert.True(HasPurple(bmp), "the X in the first cell is not drawn in its colour")
     End Sub
+
+    <Fact>
+    Public Sub DrawDuringASecondRefreshShowsAWholePicture()
+        Convert(New Bitmap(300, 300), New SingleCharPlugin, New SingleColorPlugin)
+        Drawer.CharRange = New Size(8, 8)
+        Dim drawn As New ManualResetEvent(False)
+        Drawer.BeginRefreshBuffer(Sub() drawn.Set())
+        Assert.True(drawn.WaitOne(60000), "the buffer was not drawn")
+
+        ' The last cell's W must be there in every frame drawn while the buffer is drawn again.
+        drawn.Reset()
+        Drawer.BeginRefreshBuffer(Sub() drawn.Set())
+        Dim frames As Integer = 0
+        Do
+            Dim bmp As New Bitmap(8, 8)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                Drawer.Draw(g, New Rectangle(0, 0, 8, 8), New Rectangle(Drawer.ImageSize.Width - 8, Drawer.ImageSize.Height - 8, 8, 8))
+            End Using
+            Assert.True(Enumerable.Range(0, 64).Any(Function(i) bmp.GetPixel(i Mod 8, i \ 8).R < 128), "frame " & frames & " lacks the last W")
+            frames += 1
+        Loop Until drawn.WaitOne(0)
+    End Sub
 End Class

@@ -51,20 +51,31 @@ Namespace Export
                 Dim segment As Double = 1 / (Converter.ResultSize.Width * Converter.ResultSize.Height)
 
                 ' One character cell per result cell. For example, 80 columns of 8 px give a width
-                ' of 640.
-                buffer = New Bitmap(ImageSize.Width, ImageSize.Height)
+                ' of 640. It is filled aside, so Draw keeps showing the previous buffer meanwhile.
+                Dim bmp As New Bitmap(ImageSize.Width, ImageSize.Height)
 
                 ' Fill buffer
-                Using g As Graphics = Graphics.FromImage(buffer)
+                Using g As Graphics = Graphics.FromImage(bmp)
                     For x As Integer = 0 To Converter.ResultSize.Width - 1
                         For y As Integer = 0 To Converter.ResultSize.Height - 1
                             ' Each character is drawn at the top-left of its cell. Glyphs wider
                             ' than charWidth overlap the next cell.
-                            g.DrawString(Converter.Characters(x, y), f, New Pen(Converter.Colors(x, y)).Brush, CType(x * charWidth, Single), CType(y * charHeight, Single))
+                            Using b As New SolidBrush(Converter.Colors(x, y))
+                                g.DrawString(Converter.Characters(x, y), f, b, CType(x * charWidth, Single), CType(y * charHeight, Single))
+                            End Using
                             rfsProgress += segment
                         Next
                     Next
                 End Using
+
+                ' The previous buffer is disposed once a Draw that holds it is done.
+                Dim old As Bitmap = buffer
+                buffer = bmp
+                If old IsNot Nothing Then
+                    SyncLock old
+                        old.Dispose()
+                    End SyncLock
+                End If
 
                 ' Set exactly to 1 so that rounding in the summed segments cannot leave it short.
                 rfsProgress = 1
