@@ -107,6 +107,18 @@ Public Class GuiTests
 
         Assert.Equal(SourceSetType.ANSI, p.DerivedFrom)
         Assert.Equal(2, p.SourceSet.Length)
+
+        ' One dialog shown again for p leaves the plugin it was shown for before alone.
+        Dim other As New CharacterPlugin
+        Dim dlg As New GUI.ANSICfgForm
+        For Each plugin In {other, p}
+            whileOpen(Function()
+                          dlg.btnClose.PerformClick()
+                          Return True
+                      End Function, Sub() dlg.ShowDialog(plugin))
+        Next
+        Assert.Equal(SourceSetType.ASCII, other.DerivedFrom)
+        Assert.Equal(CharacterPlugin.ascii.Length, other.SourceSet.Length)
     End Sub
 
     ''' <summary>

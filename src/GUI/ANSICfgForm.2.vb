@@ -3,6 +3,8 @@ Friend Class ANSICfgForm
     Private m As Conversion.Methods.CharacterPlugin
 
     Friend Overloads Sub ShowDialog(ByVal instance As Conversion.Methods.CharacterPlugin)
+        ' Cleared first, so the change handlers below leave an earlier plugin alone.
+        m = Nothing
         ' Throws if the set length falls outside the spinner's range, which starts at 2 to 255.
         nudSteps.Value = instance.SourceSet.Length
         radASCII.Checked = (instance.DerivedFrom = Conversion.Methods.SourceSetType.ASCII)

@@ -274,8 +274,9 @@ Friend Class MainForm
     End Sub
 
     Private Sub tsmInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmInfo.Click
-        Dim info As New AboutForm()
-        info.ShowDialog()
+        Using info As New AboutForm()
+            info.ShowDialog()
+        End Using
     End Sub
 
     Private Sub MainForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

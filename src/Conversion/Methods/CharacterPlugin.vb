@@ -102,8 +102,9 @@ Namespace Conversion.Methods
         End Property
 
         Public Sub ShowCfgGUI() Implements IConfigurable.ShowCfgGUI
-            Dim f As New ANSICfgForm
-            f.ShowDialog(Me)
+            Using f As New ANSICfgForm
+                f.ShowDialog(Me)
+            End Using
         End Sub
 
         Public Overrides Function ToString() As String

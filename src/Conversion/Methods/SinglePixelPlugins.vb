@@ -48,8 +48,9 @@ Namespace Conversion.Methods
         End Function
 
         Public Sub ShowCfgGUI() Implements IConfigurable.ShowCfgGUI
-            Dim f As New SngCharForm
-            f.ShowDialog(Me)
+            Using f As New SngCharForm
+                f.ShowDialog(Me)
+            End Using
         End Sub
 
         ''' <summary>
