@@ -81,6 +81,20 @@ Public Class GuiTests
     End Sub
 
     <Fact>
+    Public Sub MergeRoundedUpPastTheMaximumTakesTheLargestSquareBelowIt()
+        Dim form As New GUI.MainForm
+        form.nudMerge.Value = 4
+        form.nudMerge.Maximum = 50
+        Try
+            form.nudMerge.Value = 50
+            Assert.Equal(49, Converter.MergeCount)
+        Finally
+            GetType(GUI.MainForm).GetProperty("converterEvents", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, Nothing, Nothing)
+            form.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsProductAndVersion()
         Dim about As New GUI.AboutForm
         Dim texts As String = Nothing
