@@ -87,9 +87,10 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub ManyStripsEndingTogetherStillFinish()
-        Convert(New Bitmap(80, 2), New SingleCharPlugin)
-        For i As Integer = 1 To 30
-            RunAndWait(25)
+        Convert(New Bitmap(100, 2), New SingleCharPlugin)
+        Converter.MergeCount = 1
+        For i As Integer = 1 To 60
+            RunAndWait(100)
         Next
     End Sub
 

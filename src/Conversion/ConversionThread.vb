@@ -126,8 +126,10 @@ Public Class ConversionThread
                     Next
 
                     ' Steps over all cells total about 0.99, so only closeThread sets progress to
-                    ' exactly 1.
-                    Converter.prg += Converter.prgStep
+                    ' exactly 1. Workers add under the lock, so no step is lost.
+                    SyncLock Converter.threads
+                        Converter.prg += Converter.prgStep
+                    End SyncLock
 
                     rowValue += rowcount
                 Next

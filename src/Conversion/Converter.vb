@@ -87,7 +87,9 @@ Public Class Converter
                 .Abort()
                 .Join()
 
-                threads.Remove(threads.First)
+                SyncLock threads
+                    threads.Remove(threads.First)
+                End SyncLock
             End With
         Loop
         ' Back to NaN, which makes IsConverting false without raising Finished.
@@ -144,8 +146,8 @@ Public Class Converter
     Private Shared Sub startThreads(ByVal count As Object)
         Try
             ' Always a multiple of mrgRoot, so strips begin on cell boundaries. Example: width
-            ' 1000, 4 threads, 25 merged gives 10 times 5, so 50 px strips.
-            Dim columnwidth As Integer = CInt(Math.Ceiling(src.Width / CInt(count) / mrgCount)) * mrgRoot
+            ' 1000, 4 threads, 25 merged gives 50 cells times 5, so 250 px strips.
+            Dim columnwidth As Integer = CInt(Math.Ceiling(src.Width / CInt(count) / mrgRoot)) * mrgRoot
 
             Dim c As ConversionThread
 
@@ -165,9 +167,11 @@ Public Class Converter
         Catch x As ThreadAbortException
         End Try
         ' Cleared before closeThread so that call can finish the run if every worker has already
-        ' ended.
-        starter = Nothing
-        closeThread(Nothing)
+        ' ended. Both under the lock, so a worker ending in between cannot raise Finished too.
+        SyncLock threads
+            starter = Nothing
+            closeThread(Nothing)
+        End SyncLock
     End Sub
 
     Public Shared ReadOnly Property ResultSize() As Size
