@@ -76,10 +76,12 @@ Public Class Converter
     End Property
 
     Friend Shared Sub Abort()
-        If starter IsNot Nothing Then
+        ' Read once: the starter clears the field itself when it is done.
+        Dim s As Thread = starter
+        If s IsNot Nothing Then
             ' The starter is stopped first so no workers are added while the list is emptied.
-            starter.Abort()
-            starter.Join()
+            s.Abort()
+            s.Join()
         End If
 
         Do Until threads.Count = 0

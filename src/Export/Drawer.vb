@@ -96,9 +96,11 @@ Namespace Export
         ''' throws because a conversion is running.
         ''' </summary>
         Public Shared Sub BeginRefreshBuffer(ByVal callback As RefreshCallback)
-            If refreshThread IsNot Nothing Then
-                refreshThread.Abort()
-                refreshThread.Join()
+            ' Read once: a refresh clears the field itself when it is done.
+            Dim t As Thread = refreshThread
+            If t IsNot Nothing Then
+                t.Abort()
+                t.Join()
                 refreshThread = Nothing
             End If
 
