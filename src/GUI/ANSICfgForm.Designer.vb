@@ -84,7 +84,7 @@ Partial Class ANSICfgForm
         Me.grp16bg.Controls.Add(Me.cmb16bg4)
         Me.grp16bg.Controls.Add(Me.cmb16bg0)
         Me.grp16bg.Controls.Add(Me.cmb16bg1)
-        Me.grp16bg.Location = New System.Drawing.Point(153, 12)
+        Me.grp16bg.Location = New System.Drawing.Point(198, 12)
         Me.grp16bg.Name = "grp16bg"
         Me.grp16bg.Size = New System.Drawing.Size(118, 144)
         Me.grp16bg.TabIndex = 1
@@ -175,7 +175,7 @@ Partial Class ANSICfgForm
         Me.grp16fg.Controls.Add(Me.cmb16fgc)
         Me.grp16fg.Location = New System.Drawing.Point(12, 12)
         Me.grp16fg.Name = "grp16fg"
-        Me.grp16fg.Size = New System.Drawing.Size(135, 144)
+        Me.grp16fg.Size = New System.Drawing.Size(180, 144)
         Me.grp16fg.TabIndex = 0
         Me.grp16fg.TabStop = False
         Me.grp16fg.Text = "16 foreground colors"
@@ -303,7 +303,7 @@ Partial Class ANSICfgForm
         'cmb16fgc
         '
         Me.cmb16fgc.FormattingEnabled = True
-        Me.cmb16fgc.Location = New System.Drawing.Point(48, 16)
+        Me.cmb16fgc.Location = New System.Drawing.Point(138, 16)
         Me.cmb16fgc.Name = "cmb16fgc"
         Me.cmb16fgc.Size = New System.Drawing.Size(39, 21)
         Me.cmb16fgc.TabIndex = 1
@@ -312,7 +312,7 @@ Partial Class ANSICfgForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(282, 215)
+        Me.ClientSize = New System.Drawing.Size(327, 215)
         Me.Controls.Add(Me.grp16fg)
         Me.Controls.Add(Me.grp16bg)
         Me.Controls.Add(Me.btnCancel)

@@ -34,9 +34,13 @@ Partial Friend Class ASCIIArtDisplay
             Dim top As Integer = CInt((Export.Drawer.ImageSize.Height - Height) * vScroll.Value / vMaxScroll) + e.ClipRectangle.Top
             Export.Drawer.Draw(e.Graphics, e.ClipRectangle, New System.Drawing.Rectangle(New System.Drawing.Point(left, top), e.ClipRectangle.Size))
         ElseIf Conversion.Converter.IsConverting Then   'Converting
-            e.Graphics.DrawString("Converting...", Drawing.SystemFonts.DefaultFont, New System.Drawing.Pen(invert(BackColor)).Brush, 0, 0)
+            Using b As New System.Drawing.SolidBrush(invert(BackColor))
+                e.Graphics.DrawString("Converting...", Drawing.SystemFonts.DefaultFont, b, 0, 0)
+            End Using
         Else            'No result
-            e.Graphics.DrawString("No result image", Drawing.SystemFonts.DefaultFont, New System.Drawing.Pen(invert(BackColor)).Brush, 0, 0)
+            Using b As New System.Drawing.SolidBrush(invert(BackColor))
+                e.Graphics.DrawString("No result image", Drawing.SystemFonts.DefaultFont, b, 0, 0)
+            End Using
         End If
     End Sub
 #End Region

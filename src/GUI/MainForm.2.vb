@@ -14,6 +14,8 @@ Friend Class MainForm
         ' The converter gets its own copy of the bitmap, so the picture box and the conversion
         ' never share one Bitmap object.
         Converter.Source = New Bitmap(bmp)
+        ' Disposing the previous picture also frees its file.
+        If picSource.Image IsNot Nothing Then picSource.Image.Dispose()
         picSource.Image = bmp
     End Sub
 
@@ -202,22 +204,25 @@ Friend Class MainForm
             Try
                 ' The new bitmap starts transparent, so the display background is painted before
                 ' the characters.
-                gr.FillRectangle(New Pen(Me.Display.BackColor).Brush, bounds)
+                Using br As New SolidBrush(Me.Display.BackColor)
+                    gr.FillRectangle(br, bounds)
+                End Using
                 Drawer.Draw(gr, bounds, bounds)
             Finally
                 If gr IsNot Nothing Then gr.Dispose()
             End Try
 
-            ' The format is picked by the end of the file name. A name ending in none of these is
-            ' not saved.
+            ' The format is picked by the end of the file name, in any case. A name ending in none
+            ' of these is not saved.
             Select Case True
-                Case saveFileDlg.FileName.EndsWith("png")
+                Case saveFileDlg.FileName.ToLower.EndsWith("png")
                     bmp.Save(saveFileDlg.FileName, Imaging.ImageFormat.Png)
-                Case saveFileDlg.FileName.EndsWith("gif")
+                Case saveFileDlg.FileName.ToLower.EndsWith("gif")
                     bmp.Save(saveFileDlg.FileName, Imaging.ImageFormat.Gif)
-                Case saveFileDlg.FileName.EndsWith("bmp")
+                Case saveFileDlg.FileName.ToLower.EndsWith("bmp")
                     bmp.Save(saveFileDlg.FileName, Imaging.ImageFormat.Bmp)
             End Select
+            bmp.Dispose()
         End If
     End Sub
 

@@ -300,6 +300,7 @@ Partial Class MainForm
         Me.Controls.Add(Me.prgConverting)
         Me.Controls.Add(Me.panMerge)
         Me.Controls.Add(Me.btnConvert)
+        Me.Controls.Add(Me.picContainer)
         Me.Controls.Add(Me.panMain)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle

@@ -23,7 +23,7 @@ Public Class MainForm
 
         If ImageTyper.Conversion.Converter.IsConverting Then
             prgConverting.Location = New Point(3, panMain.Bottom + 3)
-            prgConverting.Size = New Size(Math.Min(panPreview.Left - 3, prgConverting.Location.X + CInt(prgConverting.Width * ImageTyper.Conversion.Converter.Progress)), Me.btnConvert.Bottom - prgConverting.Location.Y)
+            prgConverting.Size = New Size(Math.Min(panPreview.Left - 3, prgConverting.Location.X + CInt(panMain.Width * ImageTyper.Conversion.Converter.Progress)), Me.btnConvert.Bottom - prgConverting.Location.Y)
 
             tmrThreads.Enabled = True
         Else
