@@ -35,11 +35,11 @@ Partial Class MainForm
         Me.btnSaveResult = New System.Windows.Forms.Button
         Me.btnConvert = New System.Windows.Forms.Button
         Me.panMerge = New System.Windows.Forms.Panel
-        Me.num1 = New System.Windows.Forms.NumericUpDown
+        Me.numMerge = New System.Windows.Forms.NumericUpDown
         Me.chkMerge = New System.Windows.Forms.CheckBox
         Me.cmbThreads = New System.Windows.Forms.ComboBox
         Me.lblThreads = New System.Windows.Forms.Label
-        Me.Menu = New System.Windows.Forms.MenuStrip
+        Me.MainMenu = New System.Windows.Forms.MenuStrip
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.dlgSavePreview = New System.Windows.Forms.SaveFileDialog
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
@@ -51,8 +51,8 @@ Partial Class MainForm
         Me.picContainer = New System.Windows.Forms.Panel
         CType(Me.pic, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.panMerge.SuspendLayout()
-        CType(Me.num1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.Menu.SuspendLayout()
+        CType(Me.numMerge, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MainMenu.SuspendLayout()
         Me.panMain.SuspendLayout()
         Me.panPreview.SuspendLayout()
         Me.panResult.SuspendLayout()
@@ -159,26 +159,26 @@ Partial Class MainForm
         '
         'panMerge
         '
-        Me.panMerge.Controls.Add(Me.num1)
+        Me.panMerge.Controls.Add(Me.numMerge)
         Me.panMerge.Controls.Add(Me.chkMerge)
         Me.panMerge.Location = New System.Drawing.Point(3, 204)
         Me.panMerge.Name = "panMerge"
         Me.panMerge.Size = New System.Drawing.Size(111, 23)
         Me.panMerge.TabIndex = 17
         '
-        'num1
+        'numMerge
         '
-        Me.num1.DecimalPlaces = 2
-        Me.num1.Enabled = False
-        Me.num1.Increment = New Decimal(New Integer() {1, 0, 0, 131072})
-        Me.num1.Location = New System.Drawing.Point(65, 1)
-        Me.num1.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.num1.Minimum = New Decimal(New Integer() {1, 0, 0, 131072})
-        Me.num1.Name = "num1"
-        Me.num1.Size = New System.Drawing.Size(42, 20)
-        Me.num1.TabIndex = 11
-        Me.num1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.num1.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.numMerge.DecimalPlaces = 2
+        Me.numMerge.Enabled = False
+        Me.numMerge.Increment = New Decimal(New Integer() {1, 0, 0, 131072})
+        Me.numMerge.Location = New System.Drawing.Point(65, 1)
+        Me.numMerge.Maximum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.numMerge.Minimum = New Decimal(New Integer() {1, 0, 0, 131072})
+        Me.numMerge.Name = "numMerge"
+        Me.numMerge.Size = New System.Drawing.Size(42, 20)
+        Me.numMerge.TabIndex = 11
+        Me.numMerge.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.numMerge.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'chkMerge
         '
@@ -210,13 +210,13 @@ Partial Class MainForm
         Me.lblThreads.TabIndex = 19
         Me.lblThreads.Text = "Cores"
         '
-        'Menu
+        'MainMenu
         '
-        Me.Menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuHelp})
-        Me.Menu.Location = New System.Drawing.Point(0, 0)
-        Me.Menu.Name = "Menu"
-        Me.Menu.Size = New System.Drawing.Size(411, 24)
-        Me.Menu.TabIndex = 14
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuHelp})
+        Me.MainMenu.Location = New System.Drawing.Point(0, 0)
+        Me.MainMenu.Name = "MainMenu"
+        Me.MainMenu.Size = New System.Drawing.Size(411, 24)
+        Me.MainMenu.TabIndex = 14
         '
         'mnuFile
         '
@@ -296,7 +296,7 @@ Partial Class MainForm
         Me.Controls.Add(Me.cmbMethods)
         Me.Controls.Add(Me.lblThreads)
         Me.Controls.Add(Me.cmbThreads)
-        Me.Controls.Add(Me.Menu)
+        Me.Controls.Add(Me.MainMenu)
         Me.Controls.Add(Me.prgConverting)
         Me.Controls.Add(Me.panMerge)
         Me.Controls.Add(Me.btnConvert)
@@ -313,9 +313,9 @@ Partial Class MainForm
         Me.Text = "ImageTyper"
         CType(Me.pic, System.ComponentModel.ISupportInitialize).EndInit()
         Me.panMerge.ResumeLayout(False)
-        CType(Me.num1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.Menu.ResumeLayout(False)
-        Me.Menu.PerformLayout()
+        CType(Me.numMerge, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MainMenu.ResumeLayout(False)
+        Me.MainMenu.PerformLayout()
         Me.panMain.ResumeLayout(False)
         Me.panPreview.ResumeLayout(False)
         Me.panPreview.PerformLayout()
@@ -339,7 +339,7 @@ Partial Class MainForm
     Private WithEvents chkMerge As System.Windows.Forms.CheckBox
     Private WithEvents cmbThreads As System.Windows.Forms.ComboBox
     Private WithEvents lblThreads As System.Windows.Forms.Label
-    Private WithEvents Menu As System.Windows.Forms.MenuStrip
+    Private WithEvents MainMenu As System.Windows.Forms.MenuStrip
     Private WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents dlgSavePreview As System.Windows.Forms.SaveFileDialog
     Private WithEvents btnSavePreview As System.Windows.Forms.Button
@@ -348,7 +348,7 @@ Partial Class MainForm
     Private WithEvents panResult As System.Windows.Forms.Panel
     Private WithEvents panPreview As System.Windows.Forms.Panel
     Private WithEvents cmbMethods As System.Windows.Forms.ComboBox
-    Private WithEvents num1 As System.Windows.Forms.NumericUpDown
+    Private WithEvents numMerge As System.Windows.Forms.NumericUpDown
     Private WithEvents tmrThreads As System.Windows.Forms.Timer
     Private WithEvents picContainer As System.Windows.Forms.Panel
 

@@ -7,9 +7,9 @@ Public Class MainForm
 
     Private Sub chkMerge_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMerge.CheckedChanged
         If chkMerge.Checked Then
-            num1.Enabled = True
+            numMerge.Enabled = True
         Else
-            num1.Enabled = False
+            numMerge.Enabled = False
         End If
     End Sub
 
@@ -78,12 +78,12 @@ Public Class MainForm
             chkMerge.Text = "Pixel size"
             ' After loading, the merge control switches to whole pixel sizes 1 to 16, starting
             ' unchecked at 1.
-            num1.DecimalPlaces = 0
-            num1.Maximum = 16
-            num1.Minimum = 1
-            num1.Increment = 1
-            num1.Value = num1.Minimum
-            num1.Enabled = False
+            numMerge.DecimalPlaces = 0
+            numMerge.Maximum = 16
+            numMerge.Minimum = 1
+            numMerge.Increment = 1
+            numMerge.Value = numMerge.Minimum
+            numMerge.Enabled = False
             chkMerge.Checked = False
         Catch x As Exception
             MessageBox.Show("Source file could not be opened!", "Error - ImageTyper", MessageBoxButtons.OK, MessageBoxIcon.Error)
