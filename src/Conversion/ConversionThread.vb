@@ -75,29 +75,29 @@ Public Class ConversionThread
     ''' direction is clipped to the strip.
     ''' </summary>
     Private Sub convert()
-        Dim rowValue As Integer
-        Dim columnValue As Integer = clp.X
-        Dim linecount As Integer
-        Dim rowcount As Integer
+        Dim srcY As Integer
+        Dim srcX As Integer = clp.X
+        Dim cellWidth As Integer
+        Dim cellHeight As Integer
 
         Try
 
-            For srcColumn_p As Integer = clp.X / Converter.MergeCountRoot To clp.Right / Converter.MergeCountRoot
+            For resultColumn As Integer = clp.X / Converter.MergeCountRoot To clp.Right / Converter.MergeCountRoot
 
                 ' The loop bound may run one cell past the strip, and a width of 0 ends it.
                 ' Example: X=0, Right=12, root 5 gives cells 0..2 with widths 5, 5, 2. Right=10
                 ' stops at the third pass with 0.
-                linecount = Math.Min(Converter.MergeCountRoot, clp.Right - columnValue)
-                If linecount = 0 Then Exit For
+                cellWidth = Math.Min(Converter.MergeCountRoot, clp.Right - srcX)
+                If cellWidth = 0 Then Exit For
 
-                rowValue = clp.Y
+                srcY = clp.Y
 
-                For srcRow_p As Integer = clp.Y / Converter.MergeCountRoot To clp.Bottom / Converter.MergeCountRoot
+                For resultRow As Integer = clp.Y / Converter.MergeCountRoot To clp.Bottom / Converter.MergeCountRoot
 
-                    rowcount = Math.Min(Converter.MergeCountRoot, clp.Bottom - rowValue)
-                    If rowcount = 0 Then Exit For
+                    cellHeight = Math.Min(Converter.MergeCountRoot, clp.Bottom - srcY)
+                    If cellHeight = 0 Then Exit For
 
-                    Dim resultPosition As Point = New Point(srcColumn_p, srcRow_p)
+                    Dim resultPosition As Point = New Point(resultColumn, resultRow)
 
                     For Each c In Converter.AppliedConversions
                         Select Case True
@@ -106,10 +106,10 @@ Public Class ConversionThread
                                     Case TypeOf c Is Methods.IMultiPixelConversion(Of Char)
                                         ' Strips start at multiples of MergeCountRoot, so each
                                         ' thread writes its own range of grid columns.
-                                        Converter.charResult(srcColumn_p, srcRow_p) = DirectCast(c, Methods.IMultiPixelConversion(Of Char)).Convert(New MultiPixelContext(New Rectangle(columnValue, rowValue, linecount, rowcount), resultPosition, Me))
+                                        Converter.charResult(resultColumn, resultRow) = DirectCast(c, Methods.IMultiPixelConversion(Of Char)).Convert(New MultiPixelContext(New Rectangle(srcX, srcY, cellWidth, cellHeight), resultPosition, Me))
 
                                     Case TypeOf c Is Methods.ISinglePixelConversion(Of Char)
-                                        Converter.charResult(srcColumn_p, srcRow_p) = DirectCast(c, Methods.ISinglePixelConversion(Of Char)).Convert(New SinglePixelContext(New Point(columnValue, rowValue), resultPosition, Me))
+                                        Converter.charResult(resultColumn, resultRow) = DirectCast(c, Methods.ISinglePixelConversion(Of Char)).Convert(New SinglePixelContext(New Point(srcX, srcY), resultPosition, Me))
                                 End Select
                         End Select
 
@@ -117,10 +117,10 @@ Public Class ConversionThread
                             Case TypeOf c Is Methods.IColorConversion
                                 Select Case True
                                     Case TypeOf c Is Methods.IMultiPixelConversion(Of Color)
-                                        Converter.colorResult(srcColumn_p, srcRow_p) = DirectCast(c, Methods.IMultiPixelConversion(Of Color)).Convert(New MultiPixelContext(New Rectangle(columnValue, rowValue, linecount, rowcount), resultPosition, Me))
+                                        Converter.colorResult(resultColumn, resultRow) = DirectCast(c, Methods.IMultiPixelConversion(Of Color)).Convert(New MultiPixelContext(New Rectangle(srcX, srcY, cellWidth, cellHeight), resultPosition, Me))
 
                                     Case TypeOf c Is Methods.ISinglePixelConversion(Of Color)
-                                        Converter.colorResult(srcColumn_p, srcRow_p) = DirectCast(c, Methods.ISinglePixelConversion(Of Color)).Convert(New SinglePixelContext(New Point(columnValue, rowValue), resultPosition, Me))
+                                        Converter.colorResult(resultColumn, resultRow) = DirectCast(c, Methods.ISinglePixelConversion(Of Color)).Convert(New SinglePixelContext(New Point(srcX, srcY), resultPosition, Me))
                                 End Select
                         End Select
                     Next
@@ -131,10 +131,10 @@ Public Class ConversionThread
                         Converter.prg += Converter.prgStep
                     End SyncLock
 
-                    rowValue += rowcount
+                    srcY += cellHeight
                 Next
 
-                columnValue += linecount
+                srcX += cellWidth
             Next
 
             ' Only reached when the strip completes. An aborted worker skips this, and
