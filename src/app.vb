@@ -45,9 +45,9 @@ Public Class app
     Shared Sub main(ByVal args() As String)
         gatherMethods()
         Application.EnableVisualStyles()
-        Dim c As New GUI.MainForm()
+        Dim mainWindow As New GUI.MainForm()
         ' ShowDialog runs the message loop, so main returns when the form closes.
-        c.ShowDialog()
+        mainWindow.ShowDialog()
     End Sub
 
     Friend Shared ReadOnly Property AvailableMethods() As List(Of Conversion.Methods.IConversion)

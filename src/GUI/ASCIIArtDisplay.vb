@@ -26,7 +26,7 @@ Partial Friend Class ASCIIArtDisplay
     End Function
 
 #Region "Drawing"
-    Private Sub ASCIIArtPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub ASCIIArtDisplay_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If Export.Drawer.BufferValid Then     'Result
             ' Scales the scroll value to the hidden width: image 1000 wide, panel 400, hScroll at
             ' 181 gives left 600, plus the clip's left edge.
