@@ -157,7 +157,7 @@ Public Class Converter
 
             For x As Integer = 0 To src.Width - 1 Step columnwidth
                 ' The last strip is clipped to the image width.
-                If CInt(x + columnwidth) > src.Width Then columnwidth = CInt(src.Width - x)
+                If x + columnwidth > src.Width Then columnwidth = src.Width - x
 
                 c = New ConversionThread(New Rectangle(x, 0, columnwidth, src.Height))
                 SyncLock threads

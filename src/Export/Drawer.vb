@@ -61,7 +61,7 @@ Namespace Export
                             ' Each character is drawn at the top-left of its cell. Glyphs wider
                             ' than charWidth overlap the next cell.
                             Using b As New SolidBrush(Converter.Colors(x, y))
-                                g.DrawString(Converter.Characters(x, y), f, b, CType(x * charWidth, Single), CType(y * charHeight, Single))
+                                g.DrawString(Converter.Characters(x, y), f, b, x * charWidth, y * charHeight)
                             End Using
                             rfsProgress += segment
                         Next

@@ -150,7 +150,7 @@ Friend Class MainForm
 
         If (Not countRootFloor = countRootCeiling) Then 'Menší než aktuální větší odmocnina => zvýšit na větší
             countRootD = If(Converter.MergeCountRoot < countRootD, countRootCeiling, countRootFloor)
-            If Math.Pow(countRootD, 2) > nudMerge.Maximum Then countRootD = CInt(Math.Floor(Math.Pow(nudMerge.Maximum, 0.5)))
+            If Math.Pow(countRootD, 2) > nudMerge.Maximum Then countRootD = Math.Floor(Math.Pow(nudMerge.Maximum, 0.5))
         End If
 
         Converter.MergeCountRoot = countRootD

@@ -121,9 +121,9 @@ Namespace Conversion.Methods
 
             For Each c In context
                 ' Calculate the average between the rgb components.
-                total += CInt(c.R)
-                total += CInt(c.G)
-                total += CInt(c.B)
+                total += c.R
+                total += c.G
+                total += c.B
             Next
 
             Return usedSet( _
