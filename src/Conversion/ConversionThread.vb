@@ -47,7 +47,6 @@ Public Class ConversionThread
         ' Format32bppArgb fixes 4 bytes per pixel, stored as B, G, R, A, which GetPixel depends
         ' on.
         Dim srcBD As BitmapData = srcImage.LockBits(New Rectangle(New Point(0, 0), srcImage.Size), ImageLockMode.ReadOnly, PixelFormat.Format32bppArgb)
-        srcImage = Nothing
 
         stride = srcBD.Stride
 
@@ -55,8 +54,7 @@ Public Class ConversionThread
         ReDim bytes(stride * srcHeight - 1)
         Marshal.Copy(srcBD.Scan0, bytes, 0, bytes.Length)
 
-        ' Unlocks through Converter.Source because the local reference was already cleared.
-        Converter.Source.UnlockBits(srcBD)
+        srcImage.UnlockBits(srcBD)
     End Sub
 
     Friend Shared Sub DeleteBytes()

@@ -6,14 +6,6 @@ Friend NotInheritable Partial Class AboutForm
     ''' box is loaded.
     ''' </summary>
     Private Sub AboutForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim s As String
-
-        If My.Application.Info.Title <> "" Then
-            s = My.Application.Info.Title
-        Else
-            s = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
-        End If
-
         Me.LabelProductName.Text = My.Application.Info.ProductName
         Me.LabelVersion.Text = String.Format("Version {0}", My.Application.Info.Version.ToString)
         Me.LabelCopyright.Text = My.Application.Info.Copyright

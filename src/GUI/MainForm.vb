@@ -4,7 +4,6 @@ Imports ImageTyper.Export
 Imports System.IO
 Namespace GUI
 Friend Class MainForm
-    Private WithEvents converterInstance As New Converter
     Private guiWorking As Boolean
     Private conversionInProgress As Boolean = False
 
