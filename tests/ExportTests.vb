@@ -63,4 +63,19 @@ Public Class ExportTests
             frames += 1
         Loop Until drawn.WaitOne(0)
     End Sub
+
+    <Fact>
+    Public Sub RunOfASmallerPictureLetsARunningRefreshEnd()
+        Convert(New Bitmap(600, 600), New SingleCharPlugin, New SingleColorPlugin)
+        Drawer.CharRange = New Size(8, 8)
+        Dim drawn As New ManualResetEvent(False)
+        Drawer.BeginRefreshBuffer(Sub() drawn.Set())
+        Do Until Drawer.RefreshProgress > 0 And Drawer.RefreshProgress < 1
+            Thread.Sleep(1)
+        Loop
+
+        Convert(New Bitmap(4, 4), New SingleCharPlugin, New SingleColorPlugin)
+        Assert.False(drawn.WaitOne(0), "the refresh ended before the run, so the case proves nothing")
+        Assert.True(drawn.WaitOne(60000), "the refresh begun before the run did not end")
+    End Sub
 End Class

@@ -46,9 +46,14 @@ Namespace Export
                 ' stays invalid and the callback is not invoked.
                 If ImageSize.IsEmpty Then Return
 
+                ' Read once: a run that starts meanwhile replaces the result and its size, and this
+                ' refresh goes on drawing the result it began with.
+                Dim cells As Size = Converter.ResultSize
+                Dim chars(,) As Char = Converter.Characters, colors(,) As Color = Converter.Colors
+
                 ' Progress share of one cell. For example, an 80x25 result gives 1/2000 = 0.0005
                 ' per cell.
-                Dim segment As Double = 1 / (Converter.ResultSize.Width * Converter.ResultSize.Height)
+                Dim segment As Double = 1 / (cells.Width * cells.Height)
 
                 ' One character cell per result cell. For example, 80 columns of 8 px give a width
                 ' of 640. It is filled aside, so Draw keeps showing the previous buffer meanwhile.
@@ -56,12 +61,12 @@ Namespace Export
 
                 ' Fill buffer
                 Using g As Graphics = Graphics.FromImage(bmp)
-                    For x As Integer = 0 To Converter.ResultSize.Width - 1
-                        For y As Integer = 0 To Converter.ResultSize.Height - 1
+                    For x As Integer = 0 To cells.Width - 1
+                        For y As Integer = 0 To cells.Height - 1
                             ' Each character is drawn at the top-left of its cell. Glyphs wider
                             ' than charWidth overlap the next cell.
-                            Using b As New SolidBrush(Converter.Colors(x, y))
-                                g.DrawString(Converter.Characters(x, y), f, b, x * charWidth, y * charHeight)
+                            Using b As New SolidBrush(colors(x, y))
+                                g.DrawString(chars(x, y), f, b, x * charWidth, y * charHeight)
                             End Using
                             rfsProgress += segment
                         Next
